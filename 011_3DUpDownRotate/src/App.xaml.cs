@@ -1,0 +1,6 @@
+namespace _3DUpDownRotate
+{
+    public partial class App : System.Windows.Application
+    {
+    }
+}

@@ -1,0 +1,25 @@
+using System;
+
+namespace IsFileExists
+{
+    class Program
+    {
+        static void Main( string[] args )
+        {
+            Console.Write( "ファイル名を入力してください>" );
+            // ReadLine returns null at end of input, so Trim would then throw.
+            var path = Console.In.ReadLine();
+ 
+            // Only the existence check trims surrounding spaces; the messages echo the name
+            // exactly as typed.
+            if ( System.IO.File.Exists( path.Trim() ) )
+            {
+                Console.WriteLine( "{0}は存在します。", path );
+            }
+            else
+            {
+                Console.WriteLine( "{0}は存在しません。", path );
+            }
+        }
+   }
+}

@@ -1,0 +1,8 @@
+using System.Windows;
+
+namespace VolCntrl
+{
+    public partial class App : Application
+    {
+    }
+}

@@ -1,0 +1,23 @@
+using System;
+using System.IO;
+
+namespace DirExists {
+    class Program {
+        static void Main(string[] args) {
+            Console.Write("ディレクトリ名を入力してください>");
+            string dirName = Console.In.ReadLine();
+            // Trim drops surrounding spaces, so " foo " checks "foo". ReadLine returns null at end
+            // of input, making Trim throw.
+            dirName = dirName.Trim();
+
+            // ディレクトリの存在をチェック
+
+            if (Directory.Exists(dirName)) {
+                Console.WriteLine("{0}は存在します。", dirName);
+            }
+            else {
+                Console.WriteLine("{0}は存在しません。", dirName);
+            }
+        }
+    }
+}
