@@ -13,8 +13,6 @@ public sealed class Sandbox : IDisposable
 
     public string Dir { get; } = Directory.CreateTempSubdirectory("part-").FullName;
 
-    public string Out { get; private set; } = "";
-
     public string Err { get; private set; } = "";
 
     public string PathOf(string name) => Path.Combine(Dir, name);
@@ -46,9 +44,8 @@ public sealed class Sandbox : IDisposable
         if (!process.WaitForExit(seconds * 1000))
             process.Kill(true);
         process.WaitForExit();
-        Out = output.Result;
         Err = error.Result;
-        return Out;
+        return output.Result;
     }
 
     /// <summary>Asserts that the fragments stand in the text in the given order.</summary>
