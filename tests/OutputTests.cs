@@ -32,6 +32,8 @@ public class OutputTests
     [InlineData("046_ToString", "", "面積=78.5398163397448\n",
         "文字列表現=Circleオブジェクト：半径＝5\n文字列表現=Circleオブジェクト：半径＝5")]
     [InlineData("047_ReadSmpl", "Taro\nA\nabc\n42\n", "正しい整数ではありません", "x=65 v=42")]
+    [InlineData("047_ReadSmpl", "Taro\nA\n99999999999\n42\n", "正しい整数ではありません\n整数を入力してください>正しい整数ではありません", "x=65 v=42")]
+    [InlineData("047_ReadSmpl", "Taro\nA\n", "整数を入力してください>")]
     [InlineData("049_Objects", "", "文字列表現=System.Object", "文字列表現=Objects.Circle")]
     [InlineData("051_DTAdd", "", "20 October 200503:31:42", "30 October 200504:31:42")]
     [InlineData("058_DblVSSngl", "", "sizeof(Double)=8", "sizeof(Single)=4", "Doubleでかかった時間", "Singleでかかった時間")]
@@ -41,6 +43,7 @@ public class OutputTests
     {
         using var box = new Sandbox();
         Sandbox.InOrder(box.Run(part, stdin), expected);
+        Assert.Equal("", box.Err);
     }
 
     [Fact]

@@ -14,6 +14,11 @@ namespace ChangeDrive
 
                 Console.Write("ドライブ名を入力してください>");
                 string drivename = Console.In.ReadLine();
+                // Null means input has ended, so quit rather than re-prompt forever.
+                if (drivename == null)
+                {
+                    return;
+                }
                 try
                 {
                     // Surrounding whitespace is trimmed, and any exception here is caught below,

@@ -8,7 +8,11 @@ namespace DTParse {
             for (; ; ) {
                 Console.Out.Write("日付と時刻を入力してください>");
                 string line = Console.In.ReadLine();
-                line.Trim();
+                // Null means input has ended, so quit rather than re-prompt forever.
+                if (line == null) {
+                    return;
+                }
+                line = line.Trim();
                 try {
                     // Parsing follows the current culture's date and time conventions.
                     dTime_1 = DateTime.Parse(line);

@@ -18,11 +18,18 @@ namespace ReadSmpl
             while (true) {
                 Console.Write("整数を入力してください>");
                 string line = Console.ReadLine();
+                // Null means input has ended, so quit rather than re-prompt forever.
+                if (line == null) {
+                    return;
+                }
                 try {
                     num = Convert.ToInt32(line.Trim());
                     break;
                 }
                 catch (FormatException) {
+                    Console.WriteLine("正しい整数ではありません");
+                }
+                catch (OverflowException) {
                     Console.WriteLine("正しい整数ではありません");
                 }
             }

@@ -88,7 +88,7 @@ namespace Deflate
             catch (Exception ex)
             {
                 Console.WriteLine("例外が発生しました。{0}", ex.Message);
-                outfile.Close();
+                inputByCompressedData.Close();
                 return;
             }
         }

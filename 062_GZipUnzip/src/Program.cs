@@ -76,6 +76,7 @@ namespace GZipUnzip
             catch(Exception e)
             {
                 Console.WriteLine("例外が発生しました。{0}",e.Message);
+                outFs.Close();
                 return;
             }
             Console.Write("展開後のファイル名>");
@@ -101,6 +102,7 @@ namespace GZipUnzip
             catch (Exception e)
             {
                 Console.WriteLine("例外が発生しました。{0}", e.Message);
+                compFs.Close();
                 return;
             }
 

@@ -11,8 +11,11 @@ namespace Trims
 
             // まずはトリムなし
             Console.Write("文字列>");
-            // ReadLine returns null at end of input, and the Trim calls below would then throw.
             ss = Console.ReadLine();  // 文字列を入力
+            // Null means input has ended, so there is nothing to trim.
+            if (ss == null) {
+                return;
+            }
             Console.WriteLine("入力された文字列[" + ss + "]");
 
             // トリム開始
@@ -31,6 +34,9 @@ namespace Trims
 
             Console.Write("文字列>");
             ss = Console.ReadLine();  // 文字列を入力
+            if (ss == null) {
+                return;
+            }
             // Only these three characters are removed, so a tab or full-width space at either end
             // stays, unlike the parameterless Trim. Any run or mix counts, so " ;,ab; " becomes
             // "ab".
