@@ -33,7 +33,6 @@ public class OutputTests
         "文字列表現=Circleオブジェクト：半径＝5\n文字列表現=Circleオブジェクト：半径＝5")]
     [InlineData("047_ReadSmpl", "Taro\nA\nabc\n42\n", "正しい整数ではありません", "x=65 v=42")]
     [InlineData("047_ReadSmpl", "Taro\nA\n99999999999\n42\n", "正しい整数ではありません\n整数を入力してください>正しい整数ではありません", "x=65 v=42")]
-    [InlineData("047_ReadSmpl", "Taro\nA\n", "整数を入力してください>")]
     [InlineData("049_Objects", "", "文字列表現=System.Object", "文字列表現=Objects.Circle")]
     [InlineData("051_DTAdd", "", "20 October 200503:31:42", "30 October 200504:31:42")]
     [InlineData("058_DblVSSngl", "", "sizeof(Double)=8", "sizeof(Single)=4", "Doubleでかかった時間", "Singleでかかった時間")]
@@ -43,6 +42,21 @@ public class OutputTests
     {
         using var box = new Sandbox();
         Sandbox.InOrder(box.Run(part, stdin), expected);
+        Assert.Equal("", box.Err);
+    }
+
+    [Theory]
+    [InlineData("013_IsFileExists")]
+    [InlineData("019_ChrArray")]
+    [InlineData("034_DirExists")]
+    [InlineData("036_ChangeDir")]
+    [InlineData("042_Dirls")]
+    [InlineData("047_ReadSmpl", "Taro\nA\n")]
+    [InlineData("061_DriveType")]
+    public void QuitsQuietlyAtEndOfInput(string part, string stdin = "")
+    {
+        using var box = new Sandbox();
+        box.Run(part, stdin, seconds: 20);
         Assert.Equal("", box.Err);
     }
 

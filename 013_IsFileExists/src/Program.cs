@@ -7,8 +7,12 @@ namespace IsFileExists
         static void Main( string[] args )
         {
             Console.Write( "ファイル名を入力してください>" );
-            // ReadLine returns null at end of input, so Trim would then throw.
             var path = Console.In.ReadLine();
+            // Null means input has ended, so there is no name to check.
+            if ( path == null )
+            {
+                return;
+            }
  
             // Only the existence check trims surrounding spaces; the messages echo the name
             // exactly as typed.

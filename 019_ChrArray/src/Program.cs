@@ -10,6 +10,11 @@ namespace ChrArray
         {
             Console.Write("文字列>");
             string str = Console.ReadLine();
+            // Null means input has ended, so there is nothing to list.
+            if (str == null)
+            {
+                return;
+            }
             char[] chr = str.ToCharArray();//chr宣言&代入
 
             foreach (char c in chr)//foreach文 chrから1つずつ取り出し&cに代入

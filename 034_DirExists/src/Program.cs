@@ -6,8 +6,11 @@ namespace DirExists {
         static void Main(string[] args) {
             Console.Write("ディレクトリ名を入力してください>");
             string dirName = Console.In.ReadLine();
-            // Trim drops surrounding spaces, so " foo " checks "foo". ReadLine returns null at end
-            // of input, making Trim throw.
+            // Null means input has ended, so there is no name to check.
+            if (dirName == null) {
+                return;
+            }
+            // Trim drops surrounding spaces, so " foo " checks "foo".
             dirName = dirName.Trim();
 
             // ディレクトリの存在をチェック

@@ -8,6 +8,10 @@ namespace ChangeDir {
 
             /* コマンドラインから入力された文字列の取得 */
             String dir = Console.In.ReadLine();
+            // Null means input has ended, so there is no folder to enter.
+            if (dir == null) {
+                return;
+            }
             // systemライブラリ
             dir = dir.Trim();
             // An empty or whitespace-only name fails this check too, so the early return keeps

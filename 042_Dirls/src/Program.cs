@@ -9,8 +9,12 @@ namespace Dirls
         {
             Console.Write("パス名を入力してください>");
             string path = Console.In.ReadLine();
-            // ReadLine returns null at end of input, so Trim would throw here; trimming lets stray
-            // spaces around a typed path still match.
+            // Null means input has ended, so there is no path to list.
+            if (path == null)
+            {
+                return;
+            }
+            // Trimming lets stray spaces around a typed path still match.
             path = path.Trim();
             if (Directory.Exists(path) == false)
             {

@@ -25,6 +25,10 @@ namespace DriveType {
 			while (true) {
 				Console.Out.Write("ドライブ名を入力してください>");
 				drive = Console.In.ReadLine();
+				// Null means input has ended, so quit rather than re-prompt forever.
+				if (drive == null) {
+					return;
+				}
 				drive = drive.Trim();
 				try {
 					// The Win32 return is cast to int to match the DRIVE_ constants; the loop only
