@@ -1,5 +1,5 @@
 Imports System
-Imports System.Io
+Imports System.IO
 Imports System.Windows
 Imports System.Windows.Automation
 Imports System.Windows.Controls

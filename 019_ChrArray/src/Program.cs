@@ -21,7 +21,7 @@ namespace ChrArray
             {
                 // Each UTF-16 unit prints separately, so a surrogate pair prints as two lines; 'A'
                 // gives A:0x0041.
-                Console.WriteLine("{0}:0x{1:X4} ", (char)c,(int)c);//int型に変換して出力
+                Console.WriteLine("{0}:0x{1:X4} ", c,(int)c);//int型に変換して出力
             }
         }
     }

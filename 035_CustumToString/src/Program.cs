@@ -9,7 +9,7 @@ namespace CustumToString
             //int構造体型の値をコンソールに表示する
             int a = 123;
             // The int is converted to text first, so the format item receives a string.
-            Console.WriteLine("int.ToString()={0}", (object)a.ToString());
+            Console.WriteLine("int.ToString()={0}", a.ToString());
 
             //.NETで定義されているクラスも同様にToString()メソッドを使用できる
             System.Drawing.Point p = new System.Drawing.Point(10, 20);

@@ -32,13 +32,13 @@ namespace MidiPlay
             // Short message packs status in the low byte, note in the next byte and velocity in
             // the third; 0x600090 is note-on, channel 1, velocity 0x60, so note 60 gives 0x603C90.
             op = op + (note << 8);
-            midiOutShortMsg(hMidi, (op));
+            midiOutShortMsg(hMidi, op);
             Thread.Sleep(duration);
             // Note-off on channel 1 with velocity 0; the note must fit in 0-127 or it spills into
             // the velocity byte.
             op = 0x000080;   // note off
             op = op + (note << 8);
-            midiOutShortMsg(hMidi, (op));
+            midiOutShortMsg(hMidi, op);
         }
 
         static void Main(string[] args)

@@ -16,7 +16,7 @@ namespace SoundPlayer
             InitializeComponent();
         }
 
-        //「開く」ボタンを押したときに呼ばれるイベント S-005
+        //「開く」ボタンを押したときに呼ばれるイベント
 
         private void btnOpen_Click(object sender, RoutedEventArgs e)
         {
@@ -31,7 +31,7 @@ namespace SoundPlayer
             label1.Content = dlg.FileName;
         }
 
-      //  「再生」ボタンを押したときに呼ばれるイベント S-006 
+      //  「再生」ボタンを押したときに呼ばれるイベント
         private void btnPlay_Click(object sender, RoutedEventArgs e)
         {
             // Play and Stop only take effect because the MediaElement's LoadedBehavior is Manual
@@ -39,7 +39,7 @@ namespace SoundPlayer
             mediaelm.Play();
         }
 
-  // 「停止」ボタンを押したときに呼ばれるイベント　S-007
+  // 「停止」ボタンを押したときに呼ばれるイベント
         private void btnStop_Click(object sender, RoutedEventArgs e)
         {
             mediaelm.Stop();
