@@ -3,7 +3,7 @@ using System;
 namespace DTParse {
     internal class Program {
         private static void Main(string[] args) {
-            DateTime dTime_1;
+            DateTime dTime;
 
             for (; ; ) {
                 Console.Out.Write("日付と時刻を入力してください>");
@@ -15,17 +15,17 @@ namespace DTParse {
                 line = line.Trim();
                 try {
                     // Parsing follows the current culture's date and time conventions.
-                    dTime_1 = DateTime.Parse(line);
+                    dTime = DateTime.Parse(line);
                 }
                 catch (FormatException) {
                     Console.Out.WriteLine("日付と時刻の書式が不正です。");
                     continue;
                 }
-                // The loop is left only after a successful parse, so dTime_1 is assigned before it
+                // The loop is left only after a successful parse, so dTime is assigned before it
                 // is printed.
                 break;
             }
-            Console.Out.WriteLine(dTime_1.ToString());
+            Console.Out.WriteLine(dTime.ToString());
         }
     }
 }

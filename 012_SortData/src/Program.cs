@@ -2,9 +2,9 @@ using System;
 namespace SortData {
   class Program {
     static void Main(string[] args){
-      string[] hello = new string[]{"Pochi", "Kenta", "Wanko", "Akira", "Peppy"};
+      string[] dogNames = new string[]{"Pochi", "Kenta", "Wanko", "Akira", "Peppy"};
       Console.WriteLine("ソート前");
-      foreach (string dogName in hello) {
+      foreach (string dogName in dogNames) {
         Console.WriteLine(dogName);
       }
       // Blank line separates the two lists.
@@ -12,10 +12,10 @@ namespace SortData {
 
       // Array.Sort reorders the array in place, so the second loop prints the same array in sorted
       // order.
-      Array.Sort(hello);
+      Array.Sort(dogNames);
 
       Console.WriteLine("ソート後");
-      foreach (string dogName in hello) {
+      foreach (string dogName in dogNames) {
         Console.WriteLine(dogName);
       }
     }

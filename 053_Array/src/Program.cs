@@ -8,32 +8,27 @@ namespace Array
         {
             var rand = new Random();
            
-            int[] ParentRandomValue = new int[5];
-            // The bound 5 must match the array size.
-            for (int i = 0; i < 5; i++)
+            int[] randomValues = new int[5];
+            for (int i = 0; i < randomValues.Length; i++)
             {
                 // Random.Next() returns a non-negative int below int.MaxValue, so every element
                 // lies in 0..2147483646 and the output differs on each run.
-                ParentRandomValue[i] = rand.Next();
+                randomValues[i] = rand.Next();
             }
 
-            Console.WriteLine("配列のサイズ={0}", ParentRandomValue.Length);
+            Console.WriteLine("配列のサイズ={0}", randomValues.Length);
             Console.WriteLine("配列の内容");
-            foreach (var t in ParentRandomValue)
+            foreach (var t in randomValues)
             {
                 Console.WriteLine(t);
             }
 
+            var names = new[] { "Pochi", "Kenta", "山田花子" };
+            Console.WriteLine("配列のサイズ={0}", names.Length);
+            Console.WriteLine("配列の内容");
+            foreach (var name in names)
             {
-                var Person = new[] { "Pochi", "Kenta", "山田花子" };
-                {
-                    Console.WriteLine("配列のサイズ={0}", Person.Length);
-                    Console.WriteLine("配列の内容");
-                    foreach (var name in Person)
-                    {
-                        Console.WriteLine(name);
-                    }
-                }
+                Console.WriteLine(name);
             }
         }
     }

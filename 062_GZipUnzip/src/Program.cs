@@ -90,12 +90,12 @@ namespace GZipUnzip
                 // The extra 100 bytes are the slack ReadAllBytesFromStream needs for its fixed
                 // 100-byte requests; for a 250-byte input this gives 350.
                 byte[] decomp = new byte[length + 100];
-                int dataRed = ReadAllBytesFromStream(zipStream,decomp);
+                int dataRead = ReadAllBytesFromStream(zipStream,decomp);
                 zipStream.Close();
                 Console.WriteLine("zipStream Closed");
 
                 FileStream decompFs = new FileStream(inName, FileMode.Create);
-                decompFs.Write(decomp, 0, dataRed);
+                decompFs.Write(decomp, 0, dataRead);
                 decompFs.Close();
 
             }

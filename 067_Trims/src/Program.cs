@@ -7,51 +7,51 @@ namespace Trims
         static void Main(string[] args)
         {
 
-            string ss;
+            string str;
 
             // まずはトリムなし
             Console.Write("文字列>");
-            ss = Console.ReadLine();  // 文字列を入力
+            str = Console.ReadLine();  // 文字列を入力
             // Null means input has ended, so there is nothing to trim.
-            if (ss == null) {
+            if (str == null) {
                 return;
             }
-            Console.WriteLine("入力された文字列[" + ss + "]");
+            Console.WriteLine("入力された文字列[" + str + "]");
 
             // トリム開始
-            string sss = ss.Trim();  // 前後の空白を除き
-            Console.WriteLine("前後の空白を除去[" + sss + "]");
+            string trimmed = str.Trim();  // 前後の空白を除き
+            Console.WriteLine("前後の空白を除去[" + trimmed + "]");
 
-            string ssss = ss.TrimStart();    // 前の空白を除く
-            Console.WriteLine("前の空白を除去[" + ssss + "]");
+            string trimmedStart = str.TrimStart();    // 前の空白を除く
+            Console.WriteLine("前の空白を除去[" + trimmedStart + "]");
 
-            string sssss = ss.TrimEnd();    // 後ろの空白を除く
-            Console.WriteLine("後の空白を除去[" + sssss + "]");
+            string trimmedEnd = str.TrimEnd();    // 後ろの空白を除く
+            Console.WriteLine("後の空白を除去[" + trimmedEnd + "]");
 
 
 
             // 空白のほかにもトリムできます。
 
             Console.Write("文字列>");
-            ss = Console.ReadLine();  // 文字列を入力
-            if (ss == null) {
+            str = Console.ReadLine();  // 文字列を入力
+            if (str == null) {
                 return;
             }
             // Only these three characters are removed, so a tab or full-width space at either end
             // stays, unlike the parameterless Trim. Any run or mix counts, so " ;,ab; " becomes
             // "ab".
             char[] chars = { ' ', ';', ',' };
-            Console.WriteLine("入力された文字列[" + ss + "]");
+            Console.WriteLine("入力された文字列[" + str + "]");
 
             // トリム開始
-            sss = ss.Trim(chars);  // 前後の空白を除き
-            Console.WriteLine("前後の空白を除去[" + sss + "]");
+            trimmed = str.Trim(chars);  // 前後の空白を除き
+            Console.WriteLine("前後の空白を除去[" + trimmed + "]");
 
-            ssss = ss.TrimStart(chars);    // 前の空白を除く
-            Console.WriteLine("前の空白と;および,を除去[" + ssss + "]");
+            trimmedStart = str.TrimStart(chars);    // 前の空白を除く
+            Console.WriteLine("前の空白と;および,を除去[" + trimmedStart + "]");
 
-            sssss = ss.TrimEnd(chars);    // 後ろの空白を除く
-            Console.WriteLine("後の空白と;および,を除去[" + sssss + "]");
+            trimmedEnd = str.TrimEnd(chars);    // 後ろの空白を除く
+            Console.WriteLine("後の空白と;および,を除去[" + trimmedEnd + "]");
 
         }
     }
